@@ -1,0 +1,97 @@
+Imports WakeOnLanEX.Types
+Imports WakeOnLanEX.Common
+
+Namespace Core
+''' <summary>
+''' Shared in-memory list of entries, read from and written to the address book file.
+''' </summary>
+Friend Class AddressBook
+
+  Friend Shared List As New List(Of AddressBookEntry)
+
+  Friend Shared Sub Add(ByVal addressBookEntry As AddressBookEntry)
+    List.Add(addressBookEntry)
+  End Sub
+
+  Friend Shared Sub Remove(ByVal addressBookEntry As AddressBookEntry)
+    ' Removing an entry that is not in the list does nothing.
+    If List.Contains(addressBookEntry) Then
+      List.Remove(addressBookEntry)
+    End If
+  End Sub
+
+  Friend Shared Sub Display(ByVal listView As ListView)
+    Dim itemName As String = ""
+    Dim subItemName As String = ""
+
+    listView.BeginUpdate()
+    listView.Items.Clear()
+    Ping.FirstCheck = True
+
+    For Each Entry As AddressBookEntry In List
+      Dim NewItem As New ListViewItem()
+
+      NewItem.ImageKey = "state_unknown"
+
+      NewItem.Checked = Entry.IsChecked
+      ' Actions find each entry's row through ListviewItem, so it must point at the row built
+      ' here; the status starts as Unknown with a matching image.
+      Entry.ListviewItem = NewItem
+      NewItem.Tag = Entry
+
+      Entry.ConnectionStatus = Enumerations.ConnectionStatus.Unknown
+
+      ' The first column becomes the item's own text and name; every other column becomes a
+      ' sub-item named after its column, so lookups such as SubItems("status") find it.
+      For Each Column As ColumnHeader In listView.Columns
+        Dim Item As ListViewItem.ListViewSubItem = Nothing
+
+        ' Set sub-item name and text
+        Select Case Column.Name.ToLower
+          Case "name" : itemName = Entry.Name : subItemName = Column.Name
+          Case "ip" : itemName = Entry.IP : subItemName = Column.Name
+          Case "port" : itemName = Entry.Port.ToString : subItemName = Column.Name
+          Case "status" : itemName = "Ready." : subItemName = Column.Name
+          Case "notes" : itemName = Entry.Notes : subItemName = Column.Name
+          Case "broadcastaddress" : itemName = Entry.BroadcastAddress : subItemName = Column.Name
+          Case "macid" : itemName = Entry.MacID : subItemName = Column.Name
+          Case "domain" : itemName = Entry.Domain : subItemName = Column.Name
+          Case "autoping" : itemName = CStr(Entry.AutoPing) : subItemName = Column.Name
+        End Select
+
+        ' Create new item for subitem
+        If Column.Index > 0 Then
+          Item = New ListViewItem.ListViewSubItem(NewItem, Entry.Name)
+          Item.Name = Column.Name
+          Item.Text = itemName
+          Item.Name = subItemName
+          NewItem.SubItems.Add(Item)
+        Else
+          NewItem.Text = itemName
+          NewItem.Name = subItemName
+        End If
+
+        ' Reset so a column with an unrecognised name gets blank text instead of the previous
+        ' column's value.
+        itemName = "" : subItemName = ""
+      Next
+
+      If Not listView.Items.Contains(NewItem) Then listView.Items.Add(NewItem)
+    Next
+
+    listView.EndUpdate()
+    Gui.DisplayNoEntriesBanner()
+  End Sub
+
+  Friend Shared Sub Load()
+    List = Helpers.File.Load(Of List(Of AddressBookEntry))(Locations.File.AddressBook)
+    ' A Nothing result becomes an empty list, so List is never Nothing after Load.
+    If List Is Nothing Then List = New List(Of AddressBookEntry)
+  End Sub
+
+  Friend Shared Sub Save()
+    Helpers.File.Save(List, Locations.File.AddressBook)
+  End Sub
+
+End Class
+End Namespace

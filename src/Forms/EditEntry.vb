@@ -1,0 +1,94 @@
+Option Strict On
+Option Explicit On 
+
+Imports WakeOnLanEX.Core.AddressBook
+Imports WakeOnLanEX.Enumerations
+Imports WakeOnLanEX.Types
+Imports WakeOnLanEX.Common.Forms
+Imports WakeOnLanEX.Core
+
+Namespace Forms
+Friend Class EditEntry
+#Region "Declarations"
+    Private EditType As EditType = EditType.AddEntry
+    Private Entry As AddressBookEntry
+#End Region
+
+#Region "Constructors"
+    Public Sub New(ByVal editType As EditType, ByRef entry As AddressBookEntry)
+        'The Designer needs this to work.
+        InitializeComponent()
+
+        Me.EditType = editType
+        Me.Entry = entry
+    End Sub
+#End Region
+
+#Region "Form Events"
+    Private Sub EditEntry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' Enter triggers Save.
+        Me.AcceptButton = Me.graBottom.Button2
+
+        If EditType = EditType.AddEntry Then
+            Me.Text = "Add New Entry"
+            Me.panelTop.Title = "Add New Entry"
+            Me.panelTop.Body = "Add a new entry to the address book below."
+
+            ' In add mode the entry passed in is ignored and a fresh one is edited; the caller's
+            ' variable is not updated by this assignment.
+            Entry = New AddressBookEntry()
+
+        Else
+            Me.Text = "Edit Entry: " & Entry.Name
+        End If
+
+        Me.prpGrid.SelectedObject = Entry
+
+        prpGrid.Focus()
+
+    End Sub
+    Private Sub EditEntry_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+
+        ' Clears the shared reference on every close, saved or cancelled.
+        Common.Forms.EditEntry = Nothing
+
+    End Sub
+#End Region
+
+#Region "Control Events"
+    Private Sub graBottom_Button2Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles graBottom.Button2Clicked
+
+        ' An empty name keeps the dialog open with nothing saved.
+        If Me.Entry.Name.Length = 0 Then
+            MessageBox.Show("Please enter a name for this entry.", "No Name Specified", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+
+        Me.Entry.IsChecked = True
+
+        ' Edit mode changes the passed object in place through the grid, so only a new entry needs
+        ' adding.
+        If EditType = EditType.AddEntry Then
+            Add(Entry)
+        End If
+
+        Save()
+        Display(Common.Forms.Main.lvwAddressBook)
+
+        If Common.Settings.Main.Network.PingAddressBookEntries = True Then
+            Ping.StartTimer()
+        End If
+
+        Me.Close()
+
+    End Sub
+    Private Sub graBottom_Button1Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles graBottom.Button1Clicked
+
+        Me.Close()
+
+    End Sub
+#End Region
+
+End Class
+End Namespace
