@@ -23,11 +23,11 @@ Partial Class AutoDiscover
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.panelTop = New BiQubic.Suite.Controls.GradientPanel()
+        Me.panelTop = New WakeOnLanEX.Controls.GradientPanel()
         Me.lvwDevices = New System.Windows.Forms.ListView()
         Me.colDevices_Name = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.colDevices_IP = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.graBottom = New BiQubic.Suite.Controls.GradientPanel()
+        Me.graBottom = New WakeOnLanEX.Controls.GradientPanel()
         Me.SuspendLayout()
         '
         'panelTop
@@ -51,7 +51,7 @@ Partial Class AutoDiscover
         Me.panelTop.Location = New System.Drawing.Point(-1, -1)
         Me.panelTop.MiddleColor = System.Drawing.SystemColors.AppWorkspace
         Me.panelTop.Name = "panelTop"
-        Me.panelTop.PanelStyle = BiQubic.Suite.Controls.GradientPanel.GradientStyle.ThreeColor_DarkToLightToDark
+        Me.panelTop.PanelStyle = WakeOnLanEX.Controls.GradientPanel.GradientStyle.Vista
         Me.panelTop.RightColor = System.Drawing.SystemColors.Control
         Me.panelTop.Size = New System.Drawing.Size(447, 49)
         Me.panelTop.TabIndex = 1
@@ -143,10 +143,10 @@ Partial Class AutoDiscover
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents panelTop As BiQubic.Suite.Controls.GradientPanel
+    Friend WithEvents panelTop As WakeOnLanEX.Controls.GradientPanel
     Friend WithEvents lvwDevices As System.Windows.Forms.ListView
     Friend WithEvents colDevices_Name As System.Windows.Forms.ColumnHeader
     Friend WithEvents colDevices_IP As System.Windows.Forms.ColumnHeader
-    Friend WithEvents graBottom As BiQubic.Suite.Controls.GradientPanel
+    Friend WithEvents graBottom As WakeOnLanEX.Controls.GradientPanel
 End Class
 End Namespace
