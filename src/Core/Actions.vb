@@ -264,7 +264,7 @@ Friend Class Actions
 
     ' Magic Packet: 6 x 0xFF followed by 16 x 6 Bytes in HEX format, into a string of 102 chars or bytes.
 
-    Dim ipe As New System.Net.IPEndPoint(System.Net.IPAddress.Broadcast, entry.Port)
+    Dim ipe As New System.Net.IPEndPoint(System.Net.IPAddress.Parse(entry.BroadcastAddress), entry.Port)
     Dim s As New System.Net.Sockets.Socket(ipe.AddressFamily, Net.Sockets.SocketType.Dgram, Net.Sockets.ProtocolType.Udp)
 
     Dim WoLMacAddress() As Byte = New Byte() {}
@@ -287,7 +287,8 @@ Friend Class Actions
     Dim byteCountAddress As Int32 = 16
 
     ' Resize the byte array to fit the magic packet and assign correct byte values
-    ReDim msg(byteCountZero + byteCountFF * byteCountAddress)
+    ' ReDim takes the upper bound, hence the - 1.
+    ReDim msg(byteCountZero + byteCountFF * byteCountAddress - 1)
     ' This also catches a MAC that parsed to fewer than six bytes, since WoLMacAddress(j) then
     ' falls outside the array.
     Try
@@ -305,8 +306,8 @@ Friend Class Actions
       Return "Invalid MAC ID."
     End Try
 
-    ' Connect on a UDP socket only fixes the default destination, the broadcast address on the
-    ' entry's port; nothing is sent until Send.
+    ' Connect on a UDP socket only fixes the default destination, the entry's broadcast address
+    ' on its port; nothing is sent until Send.
     s.Connect(ipe)
     Try
       s.Send(msg, 0, msg.Length, Net.Sockets.SocketFlags.None)

@@ -33,7 +33,6 @@ Friend Class AddressBook
 
       NewItem.ImageKey = "state_unknown"
 
-      NewItem.Checked = Entry.IsChecked
       ' Actions find each entry's row through ListviewItem, so it must point at the row built
       ' here; the status starts as Unknown with a matching image.
       Entry.ListviewItem = NewItem
@@ -77,6 +76,9 @@ Friend Class AddressBook
       Next
 
       If Not listView.Items.Contains(NewItem) Then listView.Items.Add(NewItem)
+      ' Checked once the row is in the list, so that ItemChecked is raised and the Send Action
+      ' button follows the checked rows.
+      NewItem.Checked = Entry.IsChecked
     Next
 
     listView.EndUpdate()

@@ -225,8 +225,10 @@ Friend Class Ping
 		Next
 
 		' Only a worker whose last increment reaches the total restarts the timer. Re-enabling it
-		' twice has no further effect.
+		' twice has no further effect. The first round after a Display only sets the icons; from
+		' then on a change pops up.
 		If PingItemsChecked >= PingItemsToCheck Then
+			FirstCheck = False
 			StartTimer()
 		End If
 	End Sub
@@ -293,8 +295,8 @@ Friend Class Ping
 				entry.ListviewItem.ImageKey = "state_fatalerror"
 		End Select
 
-		' No popup is shown while FirstCheck is set.
-		If Not FirstCheck AndAlso entry.ShowNotificationOnStatusChange Then
+		' No popup is shown while FirstCheck is set, nor when the setting turns popups off.
+		If Not FirstCheck AndAlso entry.ShowNotificationOnStatusChange AndAlso Common.Settings.Main.Network.ShowNotificationWindow Then
 			If status = WakeOnLanEX.Enumerations.ConnectionStatus.Error Then
 				Temp = "Error while pinging " & NewName & "."
 			End If

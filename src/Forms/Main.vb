@@ -98,7 +98,7 @@ Friend Class Main
 
   Private Sub Main_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Resize
 
-    BiQubic.Controls.Utilities.ListView.ResizeColumn(Me.lvwAddressBook)
+    If WakeOnLanEX.Common.Settings.Main.Network.AutomaticallyResizeColumns Then BiQubic.Controls.Utilities.ListView.ResizeColumn(Me.lvwAddressBook)
 
   End Sub
 

@@ -80,7 +80,7 @@ Namespace Types
         ''' 255.255.255.255.
         ''' </summary>
         <Category("Network"), Browsable(False), _
-         Description("The broadcast address to use for this entry when waking it up. Please note that this isn't currently used."), DefaultValue("255.255.255.255")> _
+         Description("The broadcast address to use for this entry when waking it up."), DefaultValue("255.255.255.255")> _
         Public Property BroadcastAddress() As String
             Get
                 Return _broadcastAddress

@@ -1,0 +1,128 @@
+Imports System.Threading
+Imports System.Collections.Concurrent
+Imports WakeOnLanEX.Common
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test on one long-lived UI thread, in data folders of its own, and drives the
+''' program's forms and message boxes the way a user would.
+''' </summary>
+Friend Module Harness
+
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ''' <summary>Runs the body on the UI thread and rethrows what it threw.</summary>
+    Friend Sub OnUi(ByVal body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+                                      For Each item As Action In Work.GetConsumingEnumerable()
+                                          item()
+                                      Next
+                                  End Sub)
+            UiThread.IsBackground = True
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                 f.Close()
+                             Next
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Fresh profile and program folders; returns the profile (data) folder.</summary>
+    Friend Function NewDataFolders() As String
+        Dim root As String = Path.Combine(Path.GetTempPath(), "wolex-tests", Guid.NewGuid().ToString("N"))
+        Locations.Path.Application = Path.Combine(root, "program")
+        Locations.Path.ApplicationDataOriginal = Path.Combine(root, "profile")
+        Directory.CreateDirectory(Locations.Path.Application)
+        Directory.CreateDirectory(Locations.Path.ApplicationDataOriginal)
+        Locations.CheckPortableMode()
+        Return Locations.Path.ApplicationDataOriginal
+    End Function
+
+    ''' <summary>
+    ''' Writes Settings.xml (pinging off unless the test turns it on) and an address book, then
+    ''' opens the main form as the program does.
+    ''' </summary>
+    Friend Function StartMain(ByVal entries As IEnumerable(Of Types.AddressBookEntry), Optional ByVal configure As Action(Of Types.SettingsClasses.Network) = Nothing) As Forms.Main
+        NewDataFolders()
+        Settings.Main = New Types.Settings
+        Settings.Main.Network.PingAddressBookEntries = False
+        If configure IsNot Nothing Then configure(Settings.Main.Network)
+        Settings.Save()
+        Helpers.File.Save(entries.ToList(), Locations.File.AddressBook)
+        If File.Exists(Locations.File.CustomActions) Then File.Delete(Locations.File.CustomActions)
+        Dim main As New Forms.Main
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    Friend Function Entry(ByVal name As String, Optional ByVal ip As String = "", Optional ByVal checked As Boolean = False) As Types.AddressBookEntry
+        Return New Types.AddressBookEntry With {.Name = name, .IP = ip, .IsChecked = checked, .MacID = "00-1A-2B-3C-4D-5E"}
+    End Function
+
+    Friend Function Row(ByVal main As Forms.Main, ByVal name As String) As ListViewItem
+        Return main.lvwAddressBook.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name)
+    End Function
+
+    Friend Function Status(ByVal main As Forms.Main, ByVal name As String) As String
+        Return Row(main, name).SubItems("status").Text
+    End Function
+
+    ''' <summary>Pumps messages until the condition holds or the time runs out.</summary>
+    Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
+        Dim limit As DateTime = DateTime.Now.AddSeconds(seconds)
+        Do Until condition()
+            If DateTime.Now > limit Then Return False
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>Acts on the next form of type T (a modal one too) once it is shown.</summary>
+    Friend Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+        WhenShown(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>Answers the next message box with the button of that result; returns its captions.</summary>
+    Friend Function AnswerMessageBox(ByVal answer As DialogResult) As List(Of String)
+        Dim captions As New List(Of String)
+        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
+                  Sub(f)
+                      captions.Add(f.Text)
+                      f.DialogResult = answer
+                  End Sub)
+        Return captions
+    End Function
+
+    Private Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim found As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso match(f))
+                                   If found Is Nothing Then Return
+                                   timer.Stop()
+                                   timer.Dispose()
+                                   act(found)
+                               End Sub
+        timer.Start()
+    End Sub
+
+End Module
