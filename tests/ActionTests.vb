@@ -60,7 +60,7 @@ Public Class ActionTests
         OnUi(Sub()
                  Dim main As Forms.Main = StartMain({Entry("NoIp")})
                  Row(main, "NoIp").Selected = True
-                 Dim warnings As List(Of String) = AnswerMessageBox(DialogResult.OK)
+                 Dim warnings As List(Of String) = AnswerMessageBoxes(DialogResult.OK)
                  Dim sendEnabled As Boolean = True
                  WhenShown(Of Forms.Message)(Sub(dialog)
                                                  sendEnabled = dialog.cmdSend.Enabled OrElse dialog.txtMessage.Enabled

@@ -102,18 +102,25 @@ Friend Module Harness
         WhenShown(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
     End Sub
 
-    ''' <summary>Answers the next message box with the button of that result; returns its captions.</summary>
-    Friend Function AnswerMessageBox(ByVal answer As DialogResult) As List(Of String)
+    ''' <summary>Answers the next message boxes in turn with these results; returns their captions.</summary>
+    Friend Function AnswerMessageBoxes(ByVal ParamArray answers As DialogResult()) As List(Of String)
         Dim captions As New List(Of String)
-        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
-                  Sub(f)
-                      captions.Add(f.Text)
-                      f.DialogResult = answer
-                  End Sub)
+        Dim answered As New HashSet(Of Form)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm" AndAlso Not answered.Contains(f))
+                                   If box Is Nothing Then Return
+                                   answered.Add(box)
+                                   captions.Add(box.Text)
+                                   box.DialogResult = answers(captions.Count - 1)
+                                   If captions.Count = answers.Length Then timer.Stop()
+                               End Sub
+        timer.Start()
         Return captions
     End Function
 
-    Private Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+    ''' <summary>Acts on the next shown form that matches, a modal one too.</summary>
+    Friend Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    Dim found As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso match(f))
@@ -123,6 +130,11 @@ Friend Module Harness
                                    act(found)
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>Raises a control's event as a user's click or key would, through its protected On... method.</summary>
+    Friend Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 
 End Module
