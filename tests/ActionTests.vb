@@ -62,10 +62,12 @@ Public Class ActionTests
                  Row(main, "NoIp").Selected = True
                  Dim warnings As List(Of String) = AnswerMessageBoxes(DialogResult.OK)
                  Dim sendEnabled As Boolean = True
-                 WhenShown(Of Forms.Message)(Sub(dialog)
-                                                 sendEnabled = dialog.cmdSend.Enabled OrElse dialog.txtMessage.Enabled
-                                                 dialog.cmdCancel.PerformClick()
-                                             End Sub)
+                 ' The warning comes while the dialog loads; its state is read once it has been answered.
+                 WhenShown(Function(f) TypeOf f Is Forms.Message AndAlso warnings.Count = 1,
+                           Sub(dialog)
+                               sendEnabled = DirectCast(dialog, Forms.Message).cmdSend.Enabled OrElse DirectCast(dialog, Forms.Message).txtMessage.Enabled
+                               dialog.Close()
+                           End Sub)
                  main.ctxAddressBook_Action_Message.PerformClick()
                  Assert.Equal({"Send Message"}, warnings.ToArray())
                  Assert.False(sendEnabled)

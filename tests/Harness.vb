@@ -12,6 +12,8 @@ Friend Module Harness
 
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
+    ''' <summary>The watchers a test started; whatever is left of them stops when it ends.</summary>
+    Private ReadOnly Watchers As New List(Of System.Windows.Forms.Timer)
 
     ''' <summary>Runs the body on the UI thread and rethrows what it threw.</summary>
     Friend Sub OnUi(ByVal body As Action)
@@ -34,6 +36,8 @@ Friend Module Harness
                          Catch ex As Exception
                              failure = ex
                          Finally
+                             Watchers.ForEach(Sub(t) t.Dispose())
+                             Watchers.Clear()
                              For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                  f.Close()
                              Next
@@ -68,7 +72,8 @@ Friend Module Harness
         Settings.Save()
         Helpers.File.Save(entries.ToList(), Locations.File.AddressBook)
         If File.Exists(Locations.File.CustomActions) Then File.Delete(Locations.File.CustomActions)
-        Dim main As New Forms.Main
+        ' The program's own main form is the default instance, which Core reaches as Forms.Main.
+        Dim main As Forms.Main = Global.WakeOnLanEX.My.MyProject.Forms.Main
         main.Show()
         Application.DoEvents()
         Return main
@@ -107,6 +112,7 @@ Friend Module Harness
         Dim captions As New List(Of String)
         Dim answered As New HashSet(Of Form)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        Watchers.Add(timer)
         AddHandler timer.Tick, Sub()
                                    Dim box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm" AndAlso Not answered.Contains(f))
                                    If box Is Nothing Then Return
@@ -122,6 +128,7 @@ Friend Module Harness
     ''' <summary>Acts on the next shown form that matches, a modal one too.</summary>
     Friend Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        Watchers.Add(timer)
         AddHandler timer.Tick, Sub()
                                    Dim found As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso match(f))
                                    If found Is Nothing Then Return
