@@ -61,16 +61,17 @@ Public Class ActionTests
                  Dim main As Forms.Main = StartMain({Entry("NoIp")})
                  Row(main, "NoIp").Selected = True
                  Dim warnings As List(Of String) = AnswerMessageBoxes(DialogResult.OK)
-                 Dim sendEnabled As Boolean = True
-                 ' The warning comes while the dialog loads; its state is read once it has been answered.
+                 Dim shown As Forms.Message = Nothing
+                 ' The warning comes while the dialog loads; the dialog is read once it has closed.
                  WhenShown(Function(f) TypeOf f Is Forms.Message AndAlso warnings.Count = 1,
                            Sub(dialog)
-                               sendEnabled = DirectCast(dialog, Forms.Message).cmdSend.Enabled OrElse DirectCast(dialog, Forms.Message).txtMessage.Enabled
+                               shown = DirectCast(dialog, Forms.Message)
                                dialog.Close()
                            End Sub)
                  main.ctxAddressBook_Action_Message.PerformClick()
                  Assert.Equal({"Send Message"}, warnings.ToArray())
-                 Assert.False(sendEnabled)
+                 Assert.False(shown.cmdSend.Enabled)
+                 Assert.False(shown.txtMessage.Enabled)
              End Sub)
     End Sub
 
@@ -98,6 +99,22 @@ Public Class ActionTests
                      Assert.Equal("Wake-up sent.", Status(main, "Alpha"))
                      Assert.Equal("Invalid MAC ID.", Status(main, "Colons"))
                  End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WakeUpReportsAMissingOrShortMacId()
+        OnUi(Sub()
+                 Dim none As Types.AddressBookEntry = Entry("None", checked:=True)
+                 none.MacID = ""
+                 Dim tooShort As Types.AddressBookEntry = Entry("Short", checked:=True)
+                 tooShort.MacID = "00-1A-2B"
+                 Dim main As Forms.Main = StartMain({none, tooShort})
+                 For Each name As String In {"None", "Short"}
+                     Core.Actions.PerformAction(Enumerations.ActionType.WakeUp, New List(Of Types.AddressBookEntry) From {DirectCast(Row(main, name).Tag, Types.AddressBookEntry)})
+                 Next
+                 Assert.Equal("No MAC ID specified.", Status(main, "None"))
+                 Assert.Equal("MAC ID should be 17 chars.", Status(main, "Short"))
              End Sub)
     End Sub
 
