@@ -34,7 +34,9 @@ Public Class CustomActionTests
                  Assert.True(toolbarItem.ShortcutKeys = (Keys.Control Or Keys.D1))
                  Assert.Equal({"Record", "Missing"}, main.ctxAddressBook_Custom.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text).ToArray())
 
-                 toolbarItem.PerformClick()
+                 ' Ctrl+1, as the form's key handling receives it.
+                 Dim keyMessage As Message = Message.Create(main.lvwAddressBook.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
+                 GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, New Object() {keyMessage, Keys.Control Or Keys.D1})
                  Assert.True(WaitFor(Function() File.Exists(record)))
                  Assert.Equal({"Alpha 10.0.0.1 00-1A-2B-3C-4D-5E 7"}, File.ReadAllLines(record))
                  Assert.Equal("Action Record completed.", Status(main, "Alpha"))

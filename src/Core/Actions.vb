@@ -57,14 +57,6 @@ Friend Class Actions
       ctxAddressBook_Item_New.Tag = Action
       Dim ctxAddressBook_Item As ToolStripMenuItem = ctxAddressBook_Item_New
 
-      If KeyCode < 58 Then
-        ' Only the toolbar item carries the shortcut, so one key press starts the action once.
-        tbrMain_Item.ShortcutKeys = CType((Keys.Control Or KeyCode), Keys)
-      Else
-        tbrMain_Item.ShortcutKeys = Keys.None
-        ctxAddressBook_Item.ShortcutKeys = Keys.None
-      End If
-
       ' Inserting at ActionIndex keeps the items in the order of Custom and ahead of the two fixed
       ' items; the context menu has no fixed items, so Add appends.
       Forms.Main.tbrMain_Action_Custom.DropDownItems.Insert(ActionIndex, tbrMain_Item)
@@ -72,6 +64,16 @@ Friend Class Actions
 
       Forms.Main.ctxAddressBook_Custom.DropDownItems.Add(ctxAddressBook_Item)
       AddHandler ctxAddressBook_Item.Click, AddressOf ActionClicked_ViaAddressBook
+
+      If KeyCode < 58 Then
+        ' Only the toolbar item carries the shortcut, so one key press starts the action once. It
+        ' is set once the item is laid out in its menu: only then does Mono register a shortcut.
+        Forms.Main.tbrMain_Action_Custom.DropDown.PerformLayout()
+        tbrMain_Item.ShortcutKeys = CType((Keys.Control Or KeyCode), Keys)
+      Else
+        tbrMain_Item.ShortcutKeys = Keys.None
+        ctxAddressBook_Item.ShortcutKeys = Keys.None
+      End If
 
       ActionIndex += 1
       KeyCode += 1
