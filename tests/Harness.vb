@@ -67,6 +67,7 @@ Friend Module Harness
     Friend Function StartMain(ByVal entries As IEnumerable(Of Types.AddressBookEntry), Optional ByVal configure As Action(Of Types.SettingsClasses.Network) = Nothing) As Forms.Main
         NewDataFolders()
         Settings.Main = New Types.Settings
+        Settings.DoNotSaveSettingsOnExit = False
         Settings.Main.Network.PingAddressBookEntries = False
         If configure IsNot Nothing Then configure(Settings.Main.Network)
         Settings.Save()

@@ -48,6 +48,13 @@ Public Class WindowTests
                  Assert.Contains("<MainX>40</MainX>", File.ReadAllText(Locations.File.Settings))
                  Assert.Equal("changed", Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)(0).Notes)
                  Assert.True(File.Exists(Locations.File.ColumnSettings))
+
+                 ' After portable mode was disabled without copying, the exit saves nothing.
+                 main = StartMain({Entry("Alpha")})
+                 Settings.DoNotSaveSettingsOnExit = True
+                 DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).Notes = "changed"
+                 main.ctxNotifyIcon_Exit.PerformClick()
+                 Assert.Equal("", Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)(0).Notes)
              End Sub)
     End Sub
 
