@@ -4,14 +4,6 @@ Imports WakeOnLanEX.Common
 
 Public Class ActionTests
 
-    ''' <summary>A fresh log for the Shutdown.exe and Net.exe stand-ins, read back as its lines.</summary>
-    Private Shared Function StubLog() As Func(Of String())
-        Dim log As String = Path.Combine(Path.GetTempPath(), "wolex-tests", Guid.NewGuid().ToString("N") & ".log")
-        Directory.CreateDirectory(Path.GetDirectoryName(log))
-        Environment.SetEnvironmentVariable("WOLEX_STUB_LOG", log)
-        Return Function() If(File.Exists(log), File.ReadAllLines(log), New String() {})
-    End Function
-
     <Fact>
     Public Sub ShutdownRestartAndLogOffRunTheShutdownCommandAgainstTheEntrysIp()
         OnUi(Sub()

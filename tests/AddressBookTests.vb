@@ -3,7 +3,7 @@ Imports WakeOnLanEX.Common
 Public Class AddressBookTests
 
     Private Shared Function SavedNames() As String()
-        Return Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook).Select(Function(e) e.Name).ToArray()
+        Return SavedBook().Select(Function(e) e.Name).ToArray()
     End Function
 
     <Fact>
@@ -37,7 +37,7 @@ Public Class AddressBookTests
                                                End Sub)
                  Raise(main.lvwAddressBook, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                  Assert.Equal("10.0.0.9", Row(main, "Alpha").SubItems("ip").Text)
-                 Assert.Equal("10.0.0.9", Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)(0).IP)
+                 Assert.Equal("10.0.0.9", SavedBook()(0).IP)
              End Sub)
     End Sub
 

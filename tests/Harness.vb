@@ -92,6 +92,19 @@ Friend Module Harness
         Return Row(main, name).SubItems("status").Text
     End Function
 
+    ''' <summary>A fresh log for the Shutdown.exe and Net.exe stand-ins, read back as its lines.</summary>
+    Friend Function StubLog() As Func(Of String())
+        Dim log As String = Path.Combine(Path.GetTempPath(), "wolex-tests", Guid.NewGuid().ToString("N") & ".log")
+        Directory.CreateDirectory(Path.GetDirectoryName(log))
+        Environment.SetEnvironmentVariable("WOLEX_STUB_LOG", log)
+        Return Function() If(File.Exists(log), File.ReadAllLines(log), New String() {})
+    End Function
+
+    ''' <summary>The address book as the program saved it in the data folder.</summary>
+    Friend Function SavedBook() As List(Of Types.AddressBookEntry)
+        Return Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)
+    End Function
+
     ''' <summary>Pumps messages until the condition holds or the time runs out.</summary>
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
         Dim limit As DateTime = DateTime.Now.AddSeconds(seconds)

@@ -5,8 +5,7 @@ Public Class MonitorTests
     <Fact>
     Public Sub PingRoundsShowStatusAndPopUpOnlyForLaterChanges()
         OnUi(Sub()
-                 Dim log As String = Path.Combine(Path.GetTempPath(), "wolex-tests", Guid.NewGuid().ToString("N") & ".log")
-                 Environment.SetEnvironmentVariable("WOLEX_STUB_LOG", log)
+                 Dim lines As Func(Of String()) = StubLog()
                  Dim watcher As Types.AddressBookEntry = Entry("Watcher", "127.0.0.1", checked:=True)
                  watcher.OnOnline = Enumerations.ActionType.Shutdown
                  Dim main As Forms.Main = StartMain({Entry("Alpha", "127.0.0.1"), Entry("Ghost", "no-such-host.invalid"), watcher},
@@ -20,7 +19,7 @@ Public Class MonitorTests
                  Assert.True(WaitFor(Function() Not Core.Ping.FirstCheck))
                  Assert.Null(Common.Forms.Popup)
                  ' The watcher came online while checked: its OnOnline action ran.
-                 Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains("-s -m 127.0.0.1")))
+                 Assert.True(WaitFor(Function() lines().Any(Function(l) l.Contains("-s -m 127.0.0.1"))))
 
                  DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).IP = "no-such-host.invalid"
                  Assert.True(WaitFor(Function() Common.Forms.Popup IsNot Nothing))

@@ -46,7 +46,7 @@ Public Class WindowTests
                  main.ctxNotifyIcon_Exit.PerformClick()
                  Assert.True(main.IsDisposed OrElse Not main.Visible)
                  Assert.Contains("<MainX>40</MainX>", File.ReadAllText(Locations.File.Settings))
-                 Assert.Equal("changed", Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)(0).Notes)
+                 Assert.Equal("changed", SavedBook()(0).Notes)
                  Assert.True(File.Exists(Locations.File.ColumnSettings))
 
                  ' After portable mode was disabled without copying, the exit saves nothing.
@@ -54,7 +54,7 @@ Public Class WindowTests
                  Settings.DoNotSaveSettingsOnExit = True
                  DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).Notes = "changed"
                  main.ctxNotifyIcon_Exit.PerformClick()
-                 Assert.Equal("", Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)(0).Notes)
+                 Assert.Equal("", SavedBook()(0).Notes)
              End Sub)
     End Sub
 
