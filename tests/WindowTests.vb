@@ -45,6 +45,7 @@ Public Class WindowTests
                  File.Delete(Locations.File.AddressBook)
                  main.ctxNotifyIcon_Exit.PerformClick()
                  Assert.True(main.IsDisposed OrElse Not main.Visible)
+                 Assert.False(main.NotifyIcon.Visible)
                  Assert.Contains("<MainX>40</MainX>", File.ReadAllText(Locations.File.Settings))
                  Assert.Equal("changed", SavedBook()(0).Notes)
                  Assert.True(File.Exists(Locations.File.ColumnSettings))

@@ -106,6 +106,8 @@ Friend Class Main
 
    ' cancel background jobs
    WakeOnLanEX.Core.Ping.StopTimer()
+   ' Hidden here, so that Mono's finalizer does not take the icon out of the tray after the message loop has ended.
+   Me.NotifyIcon.Visible = False
 
    ' close popup dialog (if any)
    If Not WakeOnLanEX.Common.Forms.Popup Is Nothing Then WakeOnLanEX.Common.Forms.Popup.Close()

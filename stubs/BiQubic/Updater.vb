@@ -1,6 +1,6 @@
 ' Stand-in for the maker's BiQubic update checker (BiQubic.Update), which is not to be had. It
-Imports Microsoft.VisualBasic
 ' reads the newest version number from <site>/update/<application id>.txt and tells the user.
+Imports Microsoft.VisualBasic
 Namespace Update
     Public Class Updater
         Private ReadOnly _owner As Form
