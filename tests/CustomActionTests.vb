@@ -34,6 +34,15 @@ Public Class CustomActionTests
                  Assert.True(toolbarItem.ShortcutKeys = (Keys.Control Or Keys.D1))
                  Assert.Equal({"Record", "Missing"}, main.ctxAddressBook_Custom.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text).ToArray())
 
+                 ' An edit made in the grid and then cancelled changes neither the saved file nor the action that runs.
+                 Dim saved As String = File.ReadAllText(Locations.File.CustomActions)
+                 WhenShown(Of Forms.CustomActionEditor)(Sub(editor)
+                                                            DirectCast(editor.prpGrid.SelectedObject, Types.CustomAction).Parameters = "changed"
+                                                            editor.graBottom.Button1.PerformClick()
+                                                        End Sub)
+                 main.tbrMain_CustomActions.PerformClick()
+                 Assert.Equal(saved, File.ReadAllText(Locations.File.CustomActions))
+
                  ' Ctrl+1, as the form's key handling receives it.
                  Dim keyMessage As Message = Message.Create(main.lvwAddressBook.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
                  GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, New Object() {keyMessage, Keys.Control Or Keys.D1})

@@ -2,8 +2,9 @@ Imports WakeOnLanEX.Types
 
 Namespace Forms
 ''' <summary>
-''' Edits the list of custom actions. Each list item's Tag holds its CustomAction; the grid edits
-''' the selected one in place, and Save hands the list's order to Core.Actions.Custom.
+''' Edits the list of custom actions. Each list item's Tag holds a copy of its CustomAction, which
+''' the grid edits, so that Cancel leaves Core.Actions.Custom as it was; Save hands the copies, in
+''' the list's order, to Core.Actions.Custom.
 ''' </summary>
 Friend Class CustomActionEditor
 
@@ -11,7 +12,7 @@ Friend Class CustomActionEditor
     Private Sub CustomActionEditor_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.AcceptButton = Me.graBottom.Button2
         For Each action As CustomAction In Core.Actions.Custom
-            Me.lvwActions.Items.Add(New ListViewItem(action.Name) With {.Tag = action})
+            Me.lvwActions.Items.Add(New ListViewItem(action.Name) With {.Tag = New CustomAction(action.Name) With {.Filename = action.Filename, .Parameters = action.Parameters}})
         Next
         If Me.lvwActions.Items.Count > 0 Then Me.lvwActions.Items(0).Selected = True
     End Sub
