@@ -56,6 +56,7 @@ Public Class WindowTests
                  DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).Notes = "changed"
                  main.ctxNotifyIcon_Exit.PerformClick()
                  Assert.Equal("", SavedBook()(0).Notes)
+                 Assert.False(File.Exists(Locations.File.ColumnSettings))
              End Sub)
     End Sub
 
@@ -82,6 +83,8 @@ Public Class WindowTests
                  Assert.True(Settings.PortableMode)
                  Assert.Equal(Path.Combine(Locations.Path.Application, "Settings.xml"), Locations.File.Settings)
                  Assert.Equal("Portable Mode is currently Enabled", main.tbrMain_PortableMode.ToolTipText)
+                 main.Close()
+                 Assert.True(File.Exists(Path.Combine(Locations.Path.Application, "Columns.xml")))
              End Sub)
     End Sub
 
