@@ -112,6 +112,8 @@ Namespace Common
             Locations.File.ColumnSettings = IO.Path.Combine(Locations.Path.ApplicationData, "Columns.xml")
             Locations.File.AddressBook = IO.Path.Combine(Locations.Path.ApplicationData, "Address Book.xml")
             Locations.File.CustomActions = IO.Path.Combine(Locations.Path.ApplicationData, "Custom Actions.xml")
+            ' A column editor already made keeps its columns and saves them where the other data files now are.
+            If Forms.Main IsNot Nothing AndAlso Forms.Main.ce IsNot Nothing Then Forms.Main.ce = New BiQubic.Controls.ColumnEditor(Forms.Main.lvwAddressBook, Locations.File.ColumnSettings) With {.DefaultColumns = Forms.Main.ce.DefaultColumns}
         End Sub
 
         ''' <summary>

@@ -391,7 +391,6 @@ Friend Class Main
 
         ' disable portable mode; prompt user to restart
         Common.Locations.DisablePortableMode(copyToProfile)
-        ce = New BiQubic.Controls.ColumnEditor(Me.lvwAddressBook, Common.Locations.File.ColumnSettings) With {.DefaultColumns = ce.DefaultColumns}
         MessageBox.Show("Portable mode has been disabled." & vbCrLf & vbCrLf & _
                         "All configuration changes will now be saved to your Windows user profile." & vbCrLf & vbCrLf & _
                         "WoLEX will now restart...", "Portable Mode", MessageBoxButtons.OK, windows.forms.MessageBoxIcon.Information)
@@ -410,8 +409,6 @@ Friend Class Main
         If Common.Locations.EnablePortableMode Then
           ' Re-reads the portable state only after enabling succeeded.
           Common.Locations.CheckPortableMode()
-          ' The column layout is saved where the other data files now are.
-          ce = New BiQubic.Controls.ColumnEditor(Me.lvwAddressBook, Common.Locations.File.ColumnSettings) With {.DefaultColumns = ce.DefaultColumns}
           MessageBox.Show("Portable mode has been enabled." & vbCrLf & vbCrLf & _
                           "All configuration changes will now be reflected within the WoLEX application directory. This mode persists across sessions until it has been disabled.", "Portable Mode Enabled", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
