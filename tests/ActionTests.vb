@@ -70,9 +70,9 @@ Public Class ActionTests
     <Fact>
     Public Sub WakeUpSendsTheMagicPacketToTheEntrysBroadcastAddress()
         OnUi(Sub()
-                 Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+                 Using listener As New UdpClient(New IPEndPoint(IPAddress.Parse("127.255.255.255"), 0))
                      Dim target As Types.AddressBookEntry = Entry("Alpha", checked:=True)
-                     target.BroadcastAddress = "127.0.0.1"
+                     target.BroadcastAddress = "127.255.255.255"
                      target.Port = DirectCast(listener.Client.LocalEndPoint, IPEndPoint).Port
                      Dim colons As Types.AddressBookEntry = Entry("Colons", checked:=True)
                      colons.MacID = "00:1A:2B:3C:4D:5E"

@@ -309,7 +309,9 @@ Friend Class Actions
     End Try
 
     ' Connect on a UDP socket only fixes the default destination, the entry's broadcast address
-    ' on its port; nothing is sent until Send.
+    ' on its port; nothing is sent until Send. Without broadcast enabled the system refuses a
+    ' broadcast address.
+    s.EnableBroadcast = True
     s.Connect(ipe)
     Try
       s.Send(msg, 0, msg.Length, Net.Sockets.SocketFlags.None)
