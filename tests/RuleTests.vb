@@ -90,4 +90,15 @@ Public Class RuleTests
                      Core.Actions.InjectCodes(target, "%ip|%name|%status|%port|%notes|%broadcastaddress|%macid|%domain|%autoping"))
     End Sub
 
+    <Fact>
+    Public Sub GradientPanelLeavesWhatAPaintHandlerDrawsOnTop()
+        OnUi(Sub()
+                 Using panel As New Controls.GradientPanel With {.Size = New Drawing.Size(40, 20)}, picture As New Drawing.Bitmap(40, 20)
+                     AddHandler panel.Paint, Sub(sender, e) e.Graphics.FillRectangle(Drawing.Brushes.Red, 0, 0, 40, 20)
+                     panel.DrawToBitmap(picture, New Drawing.Rectangle(0, 0, 40, 20))
+                     Assert.Equal(Drawing.Color.Red.ToArgb(), picture.GetPixel(20, 10).ToArgb())
+                 End Using
+             End Sub)
+    End Sub
+
 End Class

@@ -6,12 +6,14 @@ Partial Class GradientPanel
 
   'UserControl overrides dispose to clean up the component list.
   Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-    If disposing AndAlso components IsNot Nothing Then
-      components.Dispose()
+    ' InitializeComponent creates no components container, so it must not gate the rest.
+    If disposing Then
+      If components IsNot Nothing Then components.Dispose()
 
       Me.TitleFont.Dispose()
-      Me.gradientBackground.Dispose()
-      Me.gradientHighlight.Dispose()
+      ' The brushes exist only once the panel has painted them.
+      If Me.gradientBackground IsNot Nothing Then Me.gradientBackground.Dispose()
+      If Me.gradientHighlight IsNot Nothing Then Me.gradientHighlight.Dispose()
     End If
     MyBase.Dispose(disposing)
   End Sub

@@ -38,10 +38,6 @@ Partial Class GradientPanel
 
 #Region " Paint code "
   Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-    ' The base call raises Paint first, so anything a Paint handler draws is covered by the
-    ' gradient below.
-    MyBase.OnPaint(e)
-
     e.Graphics.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
     e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
     e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -88,32 +84,41 @@ Partial Class GradientPanel
         stringFormatter.Alignment = Me._horizontalAlignment
         stringFormatter.LineAlignment = Me._verticalAlignment
 
-        ' Draw text
-        e.Graphics.DrawString(Me._Text, Me.Font, New SolidBrush(Me._textColor), New RectangleF(1, 0, Me.Width, Me.Height + 2), stringFormatter)
-
         ' Draw 3D highlight
         If Me._text3D = True Then
-          ' The white copy is drawn after the main text, so it sits on top, shifted 2 px left and
-          ' 2 px up.
-          e.Graphics.DrawString(Me._Text, Me.Font, New SolidBrush(Color.White), New RectangleF(-1, -2, Me.Width, Me.Height + 2), stringFormatter)
+          ' The white copy is drawn before the main text, so it sits behind it, shifted 2 px left
+          ' and 2 px up.
+          Dim highlightBrush As New SolidBrush(Color.White)
+          e.Graphics.DrawString(Me._Text, Me.Font, highlightBrush, New RectangleF(-1, -2, Me.Width, Me.Height + 2), stringFormatter)
+          highlightBrush.Dispose()
         End If
+
+        ' Draw text
+        Dim textBrush As New SolidBrush(Me._textColor)
+        e.Graphics.DrawString(Me._Text, Me.Font, textBrush, New RectangleF(1, 0, Me.Width, Me.Height + 2), stringFormatter)
+        textBrush.Dispose()
+        stringFormatter.Dispose()
       End If
     End If
 
     ' Check if title is present
     If Me._title.Length > 0 Then
       ' Is user wants to draw title with shadow? If so, calculate position and display it in a lighter color
+      Dim titleBrush As New SolidBrush(Me._titleColor)
       If Me.PanelStyle = GradientStyle.Normal Then
-        e.Graphics.DrawString(Me._title, Me.TitleFont, New SolidBrush(Me._titleColor), Me._titleBodyOffsetX, Me._titleBodyOffsetY)
+        e.Graphics.DrawString(Me._title, Me.TitleFont, titleBrush, Me._titleBodyOffsetX, Me._titleBodyOffsetY)
       Else
-        e.Graphics.DrawString(Me._title, Me.TitleFont, New SolidBrush(Me._titleColor), Me._titleBodyOffsetX, Me._titleBodyOffsetY)
+        e.Graphics.DrawString(Me._title, Me.TitleFont, titleBrush, Me._titleBodyOffsetX, Me._titleBodyOffsetY)
       End If
+      titleBrush.Dispose()
     End If
 
     ' Check if body is present
     If Me._body.Length > 0 Then
       ' Draw it
-      e.Graphics.DrawString(Me._body, Me.Font, New SolidBrush(Me._textColor), New RectangleF(Me._titleBodyOffsetX + 10 + Me._bodyOffsetX, Me._titleBodyOffsetY + Me.Font.Height + 10 + Me._bodyOffsetY, Me.Width - Me._bodyOffsetX - Me._titleBodyOffsetX - Me.BodyWidthPadding, Me.Height))
+      Dim bodyBrush As New SolidBrush(Me._textColor)
+      e.Graphics.DrawString(Me._body, Me.Font, bodyBrush, New RectangleF(Me._titleBodyOffsetX + 10 + Me._bodyOffsetX, Me._titleBodyOffsetY + Me.Font.Height + 10 + Me._bodyOffsetY, Me.Width - Me._bodyOffsetX - Me._titleBodyOffsetX - Me.BodyWidthPadding, Me.Height))
+      bodyBrush.Dispose()
     End If
 
 
@@ -153,22 +158,29 @@ Partial Class GradientPanel
     If Me._overlayAlpha > 0 Then
       ' Color.FromArgb throws if the alpha is above 255, and this happens during paint, not in the
       ' setter.
-      e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(Me._overlayAlpha, Me._overlayColour)), 0, 0, Me.Width, Me.Height)
+      Dim overlayBrush As New SolidBrush(Color.FromArgb(Me._overlayAlpha, Me._overlayColour))
+      e.Graphics.FillRectangle(overlayBrush, 0, 0, Me.Width, Me.Height)
+      overlayBrush.Dispose()
     End If
 
     ' Paint border
     Select Case Me._borderStyle
       Case BorderStyle.FixedSingle
-        e.Graphics.DrawRectangle(New Pen(Me._borderColor), 0, 0, (Me.Width - 1), (Me.Height - 1))
+        Dim borderPen As New Pen(Me._borderColor)
+        e.Graphics.DrawRectangle(borderPen, 0, 0, (Me.Width - 1), (Me.Height - 1))
+        borderPen.Dispose()
 
       Case BorderStyle.Fixed3D
         ' The top and left edges use the highlight colour and the right and bottom use the
         ' lowlight colour. The right and left lines stop at Height - 2 so the bottom line owns the
         ' corner pixels.
-        e.Graphics.DrawLine(New Pen(Me._borderHighlight), 0, 0, Me.Width - 1, 0)
-        e.Graphics.DrawLine(New Pen(Me._borderLowlight), Me.Width - 1, 0, Me.Width - 1, Me.Height - 2)
-        e.Graphics.DrawLine(New Pen(Me._borderLowlight), 0, Me.Height - 1, Me.Width - 1, Me.Height - 1)
-        e.Graphics.DrawLine(New Pen(Me._borderHighlight), 0, 0, 0, Me.Height - 2)
+        Dim highlightPen As New Pen(Me._borderHighlight), lowlightPen As New Pen(Me._borderLowlight)
+        e.Graphics.DrawLine(highlightPen, 0, 0, Me.Width - 1, 0)
+        e.Graphics.DrawLine(lowlightPen, Me.Width - 1, 0, Me.Width - 1, Me.Height - 2)
+        e.Graphics.DrawLine(lowlightPen, 0, Me.Height - 1, Me.Width - 1, Me.Height - 1)
+        e.Graphics.DrawLine(highlightPen, 0, 0, 0, Me.Height - 2)
+        highlightPen.Dispose()
+        lowlightPen.Dispose()
     End Select
 
     ' Paint top border
@@ -182,6 +194,9 @@ Partial Class GradientPanel
       ' The rectangle extends 14 px below the panel, so only the top of the etch shows.
       ControlPaint.DrawBorder3D(e.Graphics, -4, Me.Height - 2, Me.Width + 24, 16, Border3DStyle.Etched)
     End If
+
+    ' The base call raises Paint last, so what a Paint handler draws sits on top of the panel.
+    MyBase.OnPaint(e)
   End Sub
 #End Region
 
