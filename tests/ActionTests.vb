@@ -10,18 +10,19 @@ Public Class ActionTests
                  Dim lines As Func(Of String()) = StubLog()
                  Dim main As Forms.Main = StartMain({Entry("Alpha", "10.0.0.1", checked:=True), Entry("NoIp", checked:=True), Entry("Off", "10.0.0.3")})
                  main.tbrMain_Action_Shutdown.PerformClick()
-                 Assert.True(WaitFor(Function() lines().Length = 2))
+                 Assert.True(WaitFor(Function() lines().Length = 1))
                  Assert.Equal("Shutdown sent.", Status(main, "Alpha"))
                  Assert.Equal("Invalid IP address.", Status(main, "NoIp"))
-                 Assert.StartsWith("Shutdown.exe -s -m 10.0.0.1 -t 0 -c Performed by Wake On LAN EX v2.00", lines().First(Function(l) l.Contains("10.0.0.1")))
+                 Assert.StartsWith("Shutdown.exe -s -m 10.0.0.1 -t 0 -c Performed by Wake On LAN EX v2.00", lines()(0))
 
                  Row(main, "Off").Selected = True
                  main.ctxAddressBook_Action_Restart.PerformClick()
-                 Assert.True(WaitFor(Function() lines().Length = 3))
-                 Assert.StartsWith("Shutdown.exe -r -m 10.0.0.3", lines()(2))
+                 Assert.True(WaitFor(Function() lines().Any(Function(l) l.StartsWith("Shutdown.exe -r -m 10.0.0.3"))))
+                 ' The entry without an IP started no command.
+                 Assert.Equal(2, lines().Length)
                  main.tbrMain_Action_LogOff.PerformClick()
-                 Assert.True(WaitFor(Function() lines().Length = 5))
-                 Assert.Contains(lines(), Function(l) l.StartsWith("Shutdown.exe -l -m 10.0.0.1"))
+                 Assert.True(WaitFor(Function() lines().Length = 3))
+                 Assert.StartsWith("Shutdown.exe -l -m 10.0.0.1", lines()(2))
                  Assert.Equal("Log-off sent.", Status(main, "Alpha"))
              End Sub)
     End Sub

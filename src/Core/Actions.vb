@@ -179,8 +179,9 @@ Friend Class Actions
 
         ' A wake-up failure is written to this entry's status and ends the whole call, so entries
         ' after it are not processed.
+        ' An entry without an IP has only its status set; the command is not run without a target.
         If actionType <> ActionType.WakeUp Then
-          ExecuteShutdownCmd(Entry, actionType)
+          If Entry.IP.Length > 0 Then ExecuteShutdownCmd(Entry, actionType)
         Else
           actionStatus = SendWakeUp(Entry)
           If actionStatus <> "OK" Then
@@ -277,6 +278,7 @@ Friend Class Actions
         WoLMacAddress(WoLMacAddress.GetUpperBound(0)) = Byte.Parse(sHexValue, Globalization.NumberStyles.HexNumber)
       Catch ex As Exception
         ' HEX value was invalid, exit sub with error message
+        s.Close()
         Return "Invalid MAC ID."
       End Try
     Next
@@ -305,18 +307,20 @@ Friend Class Actions
       Next
     Catch ex As Exception
       ' HEX value was invalid, exit sub with error message
+      s.Close()
       Return "Invalid MAC ID."
     End Try
 
     ' Connect on a UDP socket only fixes the default destination, the entry's broadcast address
     ' on its port; nothing is sent until Send. Without broadcast enabled the system refuses a
-    ' broadcast address.
+    ' broadcast address. Connect fails when no route leads there, so it is tried with the send.
     s.EnableBroadcast = True
-    s.Connect(ipe)
     Try
+      s.Connect(ipe)
       s.Send(msg, 0, msg.Length, Net.Sockets.SocketFlags.None)
     Catch ex As Exception
       MessageBox.Show("Error sending event. Please make sure that WoLEX has been granted access through any firewalls.", "Event Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
+      s.Close()
       ' PerformAction writes this text to the entry's status.
       Return "Blocked by firewall?"
     End Try
