@@ -32,6 +32,11 @@ Public Class MonitorTests
                  Assert.True(WaitFor(Function() Status(main, "Alpha") = "Online."))
                  Application.DoEvents()
                  Assert.Null(Common.Forms.Popup)
+
+                 ' An entry no longer pinged goes back to Unknown and keeps it.
+                 DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).AutoPing = False
+                 Assert.True(WaitFor(Function() Status(main, "Alpha") = "Unknown."))
+                 Assert.Equal(Enumerations.ConnectionStatus.Unknown, DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).ConnectionStatus)
              End Sub)
     End Sub
 

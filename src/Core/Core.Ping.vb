@@ -199,8 +199,10 @@ Friend Class Ping
 							End If
 						End If
 					Else
-						If Not oldValue = abe.ConnectionStatus Then
+						' An entry that is not pinged goes back to Unknown once, and keeps that status.
+						If Not abe.ConnectionStatus = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown Then
 							oldValue = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown
+							abe.ConnectionStatus = oldValue
 							Dim callBack As New ChangeStatusCallBack(AddressOf Ping.ChangeStatus)
 
 							Try
