@@ -26,10 +26,25 @@ Public Class AddressBookTests
     End Sub
 
     <Fact>
-    Public Sub EditWritesTheChangedEntryBack()
+    Public Sub EditWritesTheChangedEntryBackAndCancelLeavesItAsItWas()
         OnUi(Sub()
-                 Dim main As Forms.Main = StartMain({Entry("Alpha", "10.0.0.1")})
+                 Dim main As Forms.Main = StartMain({Entry("Alpha", "10.0.0.1")},
+                                                    Sub(network)
+                                                        network.PingAddressBookEntries = True
+                                                        network.PingAddressBookEntriesAtStartup = False
+                                                        network.PingAddressBookEntriesInterval = 900
+                                                    End Sub)
                  Row(main, "Alpha").Selected = True
+                 WhenShown(Of Forms.EditEntry)(Sub(editor)
+                                                   DirectCast(editor.prpGrid.SelectedObject, Types.AddressBookEntry).IP = "10.0.0.8"
+                                                   editor.graBottom.Button1.PerformClick()
+                                               End Sub)
+                 main.tbrMain_EditEntry.PerformClick()
+                 Assert.Equal("10.0.0.1", DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).IP)
+                 ' The editor stopped the ping timer; it runs again after Cancel.
+                 Dim timer As Timers.Timer = DirectCast(GetType(Core.Ping).GetField("_PingTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Timers.Timer)
+                 Assert.True(timer.Enabled)
+
                  WhenShown(Of Forms.EditEntry)(Sub(editor)
                                                    Assert.Equal("Edit Entry: Alpha", editor.Text)
                                                    DirectCast(editor.prpGrid.SelectedObject, Types.AddressBookEntry).IP = "10.0.0.9"

@@ -12,6 +12,7 @@ Friend Class EditEntry
 #Region "Declarations"
     Private EditType As EditType = EditType.AddEntry
     Private Entry As AddressBookEntry
+    Private Original As AddressBookEntry
 #End Region
 
 #Region "Constructors"
@@ -41,6 +42,11 @@ Friend Class EditEntry
 
         Else
             Me.Text = "Edit Entry: " & Entry.Name
+
+            ' The grid edits a copy, which Save writes back, so Cancel leaves the entry as it was.
+            Original = Entry
+            Entry = New AddressBookEntry()
+            CopyProperties(Original, Entry)
         End If
 
         Me.prpGrid.SelectedObject = Entry
@@ -52,6 +58,8 @@ Friend Class EditEntry
 
         ' Clears the shared reference on every close, saved or cancelled.
         Common.Forms.EditEntry = Nothing
+        ' The editor was opened with the ping timer stopped; it runs again however the editor closes.
+        If Common.Settings.Main.Network.PingAddressBookEntries = True Then Ping.StartTimer()
 
     End Sub
 #End Region
@@ -67,10 +75,11 @@ Friend Class EditEntry
 
         Me.Entry.IsChecked = True
 
-        ' Edit mode changes the passed object in place through the grid, so only a new entry needs
-        ' adding.
+        ' A new entry is added; in edit mode the copy is written back to the passed object.
         If EditType = EditType.AddEntry Then
             Add(Entry)
+        Else
+            CopyProperties(Entry, Original)
         End If
 
         Save()
@@ -89,6 +98,12 @@ Friend Class EditEntry
 
     End Sub
 #End Region
+
+    Private Shared Sub CopyProperties(ByVal source As AddressBookEntry, ByVal target As AddressBookEntry)
+        For Each p As Reflection.PropertyInfo In GetType(AddressBookEntry).GetProperties()
+            p.SetValue(target, p.GetValue(source, Nothing), Nothing)
+        Next
+    End Sub
 
 End Class
 End Namespace
