@@ -141,15 +141,16 @@ Namespace Common
         If Not Common.Settings.Main.Network.DoNotRepositionWindow Then
           Dim scr As Screen = System.Windows.Forms.Screen.FromControl(Forms.Main)
 
-          ' Only the top-left corner is tested, against the working area width and height.
-          If (Forms.Main.Left < 0) Or (Forms.Main.Left > scr.WorkingArea.Width) Then
-            ' Centres the window horizontally in the working area; a 1920 wide area and an 800
-            ' wide window give Left 560.
-            Forms.Main.Left = (scr.WorkingArea.Width \ 2) - (Forms.Main.Width \ 2)
+          ' Only the top-left corner is tested, against the working area's edges, which on a
+          ' secondary monitor do not start at 0.
+          If (Forms.Main.Left < scr.WorkingArea.Left) Or (Forms.Main.Left > scr.WorkingArea.Right) Then
+            ' Centres the window horizontally in the working area; a 1920 wide area at 0 and an
+            ' 800 wide window give Left 560.
+            Forms.Main.Left = scr.WorkingArea.Left + (scr.WorkingArea.Width \ 2) - (Forms.Main.Width \ 2)
           End If
 
-          If (Forms.Main.Top < 0) Or (Forms.Main.Top > scr.WorkingArea.Height) Then
-            Forms.Main.Top = (scr.WorkingArea.Height \ 2) - (Forms.Main.Height \ 2)
+          If (Forms.Main.Top < scr.WorkingArea.Top) Or (Forms.Main.Top > scr.WorkingArea.Bottom) Then
+            Forms.Main.Top = scr.WorkingArea.Top + (scr.WorkingArea.Height \ 2) - (Forms.Main.Height \ 2)
           End If
         End If
       End If

@@ -36,7 +36,7 @@ Friend Class Popup
 
 		' Keeps a 5 pixel gap from the bottom right of the primary screen's working area, which
 		' leaves out the taskbar.
-		Me.Location = New Point(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - Me.Width - 5, System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height - Me.Height - 5)
+		Me.Location = New Point(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Right - Me.Width - 5, System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height - 5)
 
 		Me.panelBkg.Image = Me.ImageLogo
 		Me.panelBkg.Title = Me.DisplayText

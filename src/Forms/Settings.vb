@@ -17,7 +17,7 @@ Friend Class Settings
 	Private Sub graBottom_Button2Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles graBottom.Button2Clicked
 
 		'!! Make sure the registry values all still match up !!
-		If Common.Settings.Main.Network.StartWithWindows <> Me.chkStartWithWindows.Checked Then
+		If Helpers.Registry.DoesStartWithWindows("WoLEX") <> Me.chkStartWithWindows.Checked Then
 			'The registry values don't match up, so we'll update ours
 			Helpers.Registry.StartWithWindows("WoLEX", Common.Locations.File.Application, "-minimise", Me.chkStartWithWindows.Checked)
 		End If

@@ -36,7 +36,7 @@ Public Class Mailslots
         sa.bInheritHandle = false
         ' The slot is opened as a client: OPEN_EXISTING with write access only.
         hMailslot = CreateFile(mailslotname, GENERIC_WRITE, FILE_SHARE_WRITE, sa, OPEN_EXISTING, FILE_ATTRIBUTE_NORMAL, 0)
-        if not hMailslot.Equals(system.IntPtr.Zero) then
+        if not hMailslot.Equals(new system.IntPtr(INVALID_HANDLE_VALUE)) then
             ' The write result is not checked and the Sub returns no status, so the caller never
             ' learns whether the message was delivered.
             WriteFile(hMailslot, msg, msg.Length, BytesWritten, nothing)
