@@ -42,8 +42,7 @@ Public Class AddressBookTests
                  main.tbrMain_EditEntry.PerformClick()
                  Assert.Equal("10.0.0.1", DirectCast(Row(main, "Alpha").Tag, Types.AddressBookEntry).IP)
                  ' The editor stopped the ping timer; it runs again after Cancel.
-                 Dim timer As Timers.Timer = DirectCast(GetType(Core.Ping).GetField("_PingTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Timers.Timer)
-                 Assert.True(timer.Enabled)
+                 Assert.True(PingTimer().Enabled)
 
                  WhenShown(Of Forms.EditEntry)(Sub(editor)
                                                    Assert.Equal("Edit Entry: Alpha", editor.Text)

@@ -105,6 +105,11 @@ Friend Module Harness
         Return Helpers.File.Load(Of List(Of Types.AddressBookEntry))(Locations.File.AddressBook)
     End Function
 
+    ''' <summary>The program's ping timer, which Core.Ping keeps to itself.</summary>
+    Friend Function PingTimer() As Timers.Timer
+        Return DirectCast(GetType(Core.Ping).GetField("_PingTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Timers.Timer)
+    End Function
+
     ''' <summary>Pumps messages until the condition holds or the time runs out.</summary>
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
         Dim limit As DateTime = DateTime.Now.AddSeconds(seconds)

@@ -22,7 +22,7 @@ Public Class RuleTests
 
     <Fact>
     Public Sub PingTimerTakesSecondsUnderAThousandAndFiveSecondsForZero()
-        Dim timer As Timers.Timer = DirectCast(GetType(Core.Ping).GetField("_PingTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Timers.Timer)
+        Dim timer As Timers.Timer = PingTimer()
         Core.Ping.SetupTimer(0)
         Assert.Equal(5000.0, timer.Interval)
         Core.Ping.SetupTimer(30)

@@ -85,10 +85,7 @@ Friend Class EditEntry
         Save()
         Display(Common.Forms.Main.lvwAddressBook)
 
-        If Common.Settings.Main.Network.PingAddressBookEntries = True Then
-            Ping.StartTimer()
-        End If
-
+        ' Closing restarts the ping timer.
         Me.Close()
 
     End Sub
