@@ -82,7 +82,7 @@ Namespace Common
 
             Try
                 ' Saving only into a freshly created directory writes defaults without overwriting
-                ' an existing settings file. Save errors are ignored.
+                ' an existing settings file. Exceptions out of Save are ignored.
                 If directoryCreated = True Then
                     Settings.Save()
                 End If

@@ -80,10 +80,11 @@ Namespace Common
 
       ' Attempt to create the settings file.
       Try
-        ' Creating the writer overwrites the settings file. If that fails, Save returns without
-        ' showing any message.
+        ' Creating the writer overwrites the settings file. If that fails, Save reports it and
+        ' returns.
         fs = New XmlTextWriter(Locations.File.Settings, Encoding.UTF8)
       Catch SecondEx
+        MessageBox.Show("There was an error while trying to save settings:" & vbNewLine & vbTab & SecondEx.Message, "Save Settings Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         If (fs IsNot Nothing) Then
           fs.Close()
         End If
