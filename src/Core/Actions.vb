@@ -30,9 +30,8 @@ Friend Class Actions
   End Sub
 
   Friend Shared Sub Display()
-    ' 49 is Keys.D1 and 57 is Keys.D9, so the first nine actions get Ctrl+1 through Ctrl+9 and
-    ' later ones get no shortcut.
-    Dim KeyCode As Int32 = 49
+    ' The first nine actions get Ctrl+1 through Ctrl+9 and later ones get no shortcut.
+    Dim KeyCode As Keys = Keys.D1
     Dim ActionIndex As Int32 = 0
 
     ' The toolbar menu ends with two fixed items that are kept. Removal walks backwards so
@@ -49,13 +48,11 @@ Friend Class Actions
 
     For Each Action As CustomAction In Custom
 
-      Dim tbrMain_Item_New As New ToolStripMenuItem(Action.Name)
-      tbrMain_Item_New.Tag = Action
-      Dim tbrMain_Item As ToolStripMenuItem = tbrMain_Item_New
+      Dim tbrMain_Item As New ToolStripMenuItem(Action.Name)
+      tbrMain_Item.Tag = Action
 
-      Dim ctxAddressBook_Item_New As New ToolStripMenuItem(Action.Name)
-      ctxAddressBook_Item_New.Tag = Action
-      Dim ctxAddressBook_Item As ToolStripMenuItem = ctxAddressBook_Item_New
+      Dim ctxAddressBook_Item As New ToolStripMenuItem(Action.Name)
+      ctxAddressBook_Item.Tag = Action
 
       ' Inserting at ActionIndex keeps the items in the order of Custom and ahead of the two fixed
       ' items; the context menu has no fixed items, so Add appends.
@@ -65,11 +62,11 @@ Friend Class Actions
       Forms.Main.ctxAddressBook_Custom.DropDownItems.Add(ctxAddressBook_Item)
       AddHandler ctxAddressBook_Item.Click, AddressOf ActionClicked_ViaAddressBook
 
-      If KeyCode < 58 Then
+      If KeyCode <= Keys.D9 Then
         ' Only the toolbar item carries the shortcut, so one key press starts the action once. It
         ' is set once the item is laid out in its menu: only then does Mono register a shortcut.
         Forms.Main.tbrMain_Action_Custom.DropDown.PerformLayout()
-        tbrMain_Item.ShortcutKeys = CType((Keys.Control Or KeyCode), Keys)
+        tbrMain_Item.ShortcutKeys = Keys.Control Or KeyCode
       Else
         tbrMain_Item.ShortcutKeys = Keys.None
         ctxAddressBook_Item.ShortcutKeys = Keys.None
@@ -146,10 +143,10 @@ Friend Class Actions
     If customEntries Is Nothing Then customEntries = AddressBook.List
 
     For Each Entry As AddressBookEntry In customEntries
-      Dim isCheckedItem As Int32 = If(selectedListNotChecked = False AndAlso Entry.ListviewItem.Checked = True, 1, 0)
-      Dim isSelectedItem As Int32 = If(selectedListNotChecked = True AndAlso Entry.ListviewItem.Selected = True, 1, 0)
+      Dim isCheckedItem As Boolean = selectedListNotChecked = False AndAlso Entry.ListviewItem.Checked
+      Dim isSelectedItem As Boolean = selectedListNotChecked AndAlso Entry.ListviewItem.Selected
 
-      If isCheckedItem = 1 OrElse isSelectedItem = 1 Then
+      If isCheckedItem OrElse isSelectedItem Then
 
         Select Case actionType
           Case ActionType.WakeUp
@@ -284,25 +281,25 @@ Friend Class Actions
     Next
 
     ' Calculate the byte counts in advance
-    Dim byteCountZero As Int32 = 6
-    ' The packet is byteCountZero 0xFF bytes followed by byteCountAddress copies of the
-    ' byteCountFF-byte address: 6 + 6 * 16 = 102.
     Dim byteCountFF As Int32 = 6
-    Dim byteCountAddress As Int32 = 16
+    ' The packet is byteCountFF 0xFF bytes followed by addressCount copies of the
+    ' byteCountMac-byte address: 6 + 6 * 16 = 102.
+    Dim byteCountMac As Int32 = 6
+    Dim addressCount As Int32 = 16
 
     ' Resize the byte array to fit the magic packet and assign correct byte values
     ' ReDim takes the upper bound, hence the - 1.
-    ReDim msg(byteCountZero + byteCountFF * byteCountAddress - 1)
+    ReDim msg(byteCountFF + byteCountMac * addressCount - 1)
     ' This also catches a MAC that parsed to fewer than six bytes, since WoLMacAddress(j) then
     ' falls outside the array.
     Try
-      For i = 0 To byteCountZero - 1
-        msg(i) = Byte.Parse("FF", Globalization.NumberStyles.HexNumber)
+      For i = 0 To byteCountFF - 1
+        msg(i) = &HFF
       Next
-      For i = 0 To byteCountAddress - 1
-        For j As Int32 = 0 To byteCountFF - 1
+      For i = 0 To addressCount - 1
+        For j As Int32 = 0 To byteCountMac - 1
           ' Copy i, byte j lands at 6 + i * 6 + j; copy 2, byte 3 goes to index 21.
-          msg(byteCountZero + i * byteCountFF + j) = WoLMacAddress(j)
+          msg(byteCountFF + i * byteCountMac + j) = WoLMacAddress(j)
         Next
       Next
     Catch ex As Exception
