@@ -27,7 +27,7 @@ Friend Class Ping
 	Private Delegate Sub ChangeStatusCallBack(ByRef entry As WakeOnLanEX.Types.AddressBookEntry, ByVal status As Enumerations.ConnectionStatus)
 	Private Delegate Sub PingAllAddressBookEntriesCallBack(ByVal lvItems As List(Of System.Windows.Forms.ListViewItem))
 	Private Delegate Sub PingTimerCallBack(ByVal sender As Object, ByVal e As Timers.ElapsedEventArgs)
-	Private Delegate Function test(ByRef addressBookEntry As WakeOnLanEX.Types.AddressBookEntry) As Enumerations.ConnectionStatus
+	Private Delegate Function AddressBookEntryConnectionStatusCallBack(ByRef addressBookEntry As WakeOnLanEX.Types.AddressBookEntry) As Enumerations.ConnectionStatus
 
 	Friend Shared Sub StartTimer()
 		Ping.PingTimer.Enabled = True
@@ -82,7 +82,6 @@ Friend Class Ping
 
 		Dim workerItem As UpdateThread
 		Dim CurrentThread As Integer = 0
-		Dim CurrentItem As Integer = 0
 
 		Dim MaxThreads As Integer = Common.Settings.Main.Network.PingAddressBookEntriesThreads
 
@@ -97,7 +96,7 @@ Friend Class Ping
 		End If
 
 		' Setup our threads.
-		PingListItems = New List(Of UpdateThread)(MaxThreads - 1)
+		PingWorkers = New List(Of UpdateThread)(MaxThreads - 1)
 		For i As Integer = 0 To MaxThreads - 1
 			workerItem = New UpdateThread
 			workerItem.Thread = New Thread(AddressOf Ping.doPingAllAddressBookEntries)
@@ -106,7 +105,7 @@ Friend Class Ping
 				.Thread.Priority = System.Threading.ThreadPriority.BelowNormal
 				.Thread.IsBackground = True
 			End With
-			PingListItems.Add(workerItem)
+			PingWorkers.Add(workerItem)
 		Next
 
 		Dim abe As WakeOnLanEX.Types.AddressBookEntry
@@ -117,14 +116,14 @@ Friend Class Ping
 
 					' Deals items round-robin. With 5 items and 2 threads, thread 0 gets items 0,
 					' 2 and 4, and thread 1 gets 1 and 3.
-					If CurrentItem = MaxThreads Then
-						CurrentItem = 0
+					If CurrentThread = MaxThreads Then
+						CurrentThread = 0
 					End If
 
-					PingListItems(CurrentItem).ListItems.Add(lvItem)
+					PingWorkers(CurrentThread).ListItems.Add(lvItem)
 
 
-					CurrentItem += 1
+					CurrentThread += 1
 					PingItemsToCheck += 1
 				End If
 			End If
@@ -134,22 +133,22 @@ Friend Class Ping
 		BailOut = False
 
 		' Start our work.
-		For Each workerItem In PingListItems
+		For Each workerItem In PingWorkers
 			If workerItem.ListItems.Count > 0 Then
 				workerItem.Thread.Start(workerItem.ListItems)
 			End If
 		Next
 		' Clear our work items.
-		PingListItems.Clear()
+		PingWorkers.Clear()
 	End Sub
 
-	Private Shared PingListItems As List(Of UpdateThread)
+	Private Shared PingWorkers As List(Of UpdateThread)
 	Private Shared PingItemsToCheck As Integer
 	Private Shared PingItemsChecked As Integer
 
 	Private Shared Sub doPingAllAddressBookEntries(ByVal items As List(Of System.Windows.Forms.ListViewItem))
 		Dim abe As WakeOnLanEX.Types.AddressBookEntry
-		Dim oldValue As Enumerations.ConnectionStatus = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown
+		Dim newStatus As Enumerations.ConnectionStatus = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown
 
 		For Each lvItem As System.Windows.Forms.ListViewItem In items
 			If lvItem.Tag IsNot Nothing Then
@@ -165,11 +164,11 @@ Friend Class Ping
 						If abe.IP IsNot Nothing AndAlso abe.IP.Length > 0 Then
 							' Check status.
 
-							oldValue = Ping.AddressBookEntryConnectionStatus(abe)
-							If oldValue <> abe.ConnectionStatus Then
+							newStatus = Ping.AddressBookEntryConnectionStatus(abe)
+							If newStatus <> abe.ConnectionStatus Then
 								' Stored before the UI call so the next round compares against the
 								' new value.
-								abe.ConnectionStatus = oldValue
+								abe.ConnectionStatus = newStatus
 
 								Dim callBack As New ChangeStatusCallBack(AddressOf Ping.ChangeStatus)
 
@@ -178,7 +177,7 @@ Friend Class Ping
 									' change. Failures, such as a closed form, are ignored.
 									Common.Forms.Main.Invoke(callBack, New Object() { _
 										abe, _
-										oldValue _
+										newStatus _
 										})
 								Catch ex As Exception
 								End Try
@@ -201,14 +200,14 @@ Friend Class Ping
 					Else
 						' An entry that is not pinged goes back to Unknown once, and keeps that status.
 						If Not abe.ConnectionStatus = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown Then
-							oldValue = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown
-							abe.ConnectionStatus = oldValue
+							newStatus = WakeOnLanEX.Enumerations.ConnectionStatus.Unknown
+							abe.ConnectionStatus = newStatus
 							Dim callBack As New ChangeStatusCallBack(AddressOf Ping.ChangeStatus)
 
 							Try
 								Common.Forms.Main.Invoke(callBack, New Object() { _
 									abe, _
-									oldValue _
+									newStatus _
 									})
 							Catch ex As Exception
 							End Try
@@ -278,11 +277,11 @@ Friend Class Ping
 			Exit Sub
 		End If
 
-		Dim Temp As String = entry.Name & " is now " & status.ToString & "."
+		Dim popupText As String = entry.Name & " is now " & status.ToString & "."
 
-		Dim NewName As String = entry.Name
+		Dim displayName As String = entry.Name
 		' A null or empty name shows as "<no-name>", but only in the error texts.
-		If NewName Is Nothing Then NewName = "<no-name>" Else If NewName.Length = 0 Then NewName = "<no-name>"
+		If displayName Is Nothing Then displayName = "<no-name>" Else If displayName.Length = 0 Then displayName = "<no-name>"
 
 		Select Case status
 			Case Enumerations.ConnectionStatus.Offline
@@ -300,14 +299,14 @@ Friend Class Ping
 		' No popup is shown while FirstCheck is set, nor when the setting turns popups off.
 		If Not FirstCheck AndAlso entry.ShowNotificationOnStatusChange AndAlso Common.Settings.Main.Network.ShowNotificationWindow Then
 			If status = WakeOnLanEX.Enumerations.ConnectionStatus.Error Then
-				Temp = "Error while pinging " & NewName & "."
+				popupText = "Error while pinging " & displayName & "."
 			End If
 
 			If status = WakeOnLanEX.Enumerations.ConnectionStatus.FatalError Then
-				Temp = "Fatal error while pinging " & NewName & "."
+				popupText = "Fatal error while pinging " & displayName & "."
 			End If
 
-			Common.Forms.ShowPopup(entry, Temp, entry.ListviewItem.ImageKey)
+			Common.Forms.ShowPopup(entry, popupText, entry.ListviewItem.ImageKey)
 		End If
 
 		If entry.ListviewItem.SubItems.ContainsKey("status") Then
