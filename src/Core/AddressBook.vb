@@ -21,7 +21,7 @@ Friend Class AddressBook
   End Sub
 
   Friend Shared Sub Display(ByVal listView As ListView)
-    Dim itemName As String = ""
+    Dim itemText As String = ""
     Dim subItemName As String = ""
 
     listView.BeginUpdate()
@@ -47,32 +47,30 @@ Friend Class AddressBook
 
         ' Set sub-item name and text
         Select Case Column.Name.ToLower
-          Case "name" : itemName = Entry.Name : subItemName = Column.Name
-          Case "ip" : itemName = Entry.IP : subItemName = Column.Name
-          Case "port" : itemName = Entry.Port.ToString : subItemName = Column.Name
-          Case "status" : itemName = "Ready." : subItemName = Column.Name
-          Case "notes" : itemName = Entry.Notes : subItemName = Column.Name
-          Case "broadcastaddress" : itemName = Entry.BroadcastAddress : subItemName = Column.Name
-          Case "macid" : itemName = Entry.MacID : subItemName = Column.Name
-          Case "domain" : itemName = Entry.Domain : subItemName = Column.Name
-          Case "autoping" : itemName = CStr(Entry.AutoPing) : subItemName = Column.Name
+          Case "name" : itemText = Entry.Name : subItemName = Column.Name
+          Case "ip" : itemText = Entry.IP : subItemName = Column.Name
+          Case "port" : itemText = Entry.Port.ToString : subItemName = Column.Name
+          Case "status" : itemText = "Ready." : subItemName = Column.Name
+          Case "notes" : itemText = Entry.Notes : subItemName = Column.Name
+          Case "broadcastaddress" : itemText = Entry.BroadcastAddress : subItemName = Column.Name
+          Case "macid" : itemText = Entry.MacID : subItemName = Column.Name
+          Case "domain" : itemText = Entry.Domain : subItemName = Column.Name
+          Case "autoping" : itemText = CStr(Entry.AutoPing) : subItemName = Column.Name
         End Select
 
         ' Create new item for subitem
         If Column.Index > 0 Then
-          Item = New ListViewItem.ListViewSubItem(NewItem, Entry.Name)
-          Item.Name = Column.Name
-          Item.Text = itemName
+          Item = New ListViewItem.ListViewSubItem(NewItem, itemText)
           Item.Name = subItemName
           NewItem.SubItems.Add(Item)
         Else
-          NewItem.Text = itemName
+          NewItem.Text = itemText
           NewItem.Name = subItemName
         End If
 
         ' Reset so a column with an unrecognised name gets blank text instead of the previous
         ' column's value.
-        itemName = "" : subItemName = ""
+        itemText = "" : subItemName = ""
       Next
 
       If Not listView.Items.Contains(NewItem) Then listView.Items.Add(NewItem)
