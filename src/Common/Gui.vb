@@ -47,11 +47,11 @@ Namespace Common
 		End Sub
 
 		Friend Shared Sub UpdateCustomActionsAddressBookState()
-            ' Despite its name, True makes the menu visible. That happens only when custom actions
-            ' exist and the menu is enabled in settings.
-            Dim hide As Boolean = (Core.Actions.Custom.Count > 0)
-			If Settings.Main.Network.ShowCustomActionsMenu = False Then hide = False
-			Forms.Main.ctxAddressBook_Custom.Visible = hide
+            ' The menu is visible only when custom actions exist and the menu is enabled in
+            ' settings.
+            Dim visible As Boolean = (Core.Actions.Custom.Count > 0)
+			If Settings.Main.Network.ShowCustomActionsMenu = False Then visible = False
+			Forms.Main.ctxAddressBook_Custom.Visible = visible
 		End Sub
 
 	End Class

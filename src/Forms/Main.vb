@@ -17,7 +17,7 @@ Friend Class Main
   ''' </summary>
   Private UserFired As Boolean
   Friend ce As BiQubic.Controls.ColumnEditor
-  Private ColumnSorterMods As WakeOnLanEX.Helpers.Controls.ListViewItemComparer
+  Private ColumnSorter As WakeOnLanEX.Helpers.Controls.ListViewItemComparer
 #End Region
 
 #Region "Events"
@@ -59,7 +59,7 @@ Friend Class Main
    Catch ex As Exception
    End Try
    ' Created after the columns are displayed, so the comparer sees the final column set.
-   Me.ColumnSorterMods = New Helpers.Controls.ListViewItemComparer(Me.lvwAddressBook)
+   Me.ColumnSorter = New Helpers.Controls.ListViewItemComparer(Me.lvwAddressBook)
 
    ' load address book
    WakeOnLanEX.Core.AddressBook.Load()
@@ -138,7 +138,7 @@ Friend Class Main
   End Sub
 
   Private Sub lvwAddressBook_ColumnClick(sender As Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles lvwAddressBook.ColumnClick
-    Me.ColumnSorterMods.ColumnClicked(e)
+    Me.ColumnSorter.ColumnClicked(e)
   End Sub
 
   Private Sub lvwAddressBook_ColumnWidthChanged(sender As Object, e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles lvwAddressBook.ColumnWidthChanged

@@ -137,7 +137,7 @@ Friend Class Popup
 		Me.Close()
 	End Sub
 
-	Private Sub sepBkg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panelBkg.Click
+	Private Sub panelBkg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panelBkg.Click
 		Me.Close()
 	End Sub
 
