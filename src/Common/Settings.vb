@@ -37,9 +37,6 @@ Namespace Common
       Dim ser As XmlSerializer
       Dim ex As Exception
 
-      ' Create a new instance of each variable.
-      ser = Nothing
-
       ' Attempt to load the settings.
       Try
         fs = New XmlTextReader(Locations.File.Settings)
@@ -76,15 +73,15 @@ Namespace Common
       ' Declare variables.
       Dim fs As XmlTextWriter = Nothing
       Dim ser As XmlSerializer
-      Dim FirstEx, SecondEx As Exception
+      Dim SerializeEx, OpenEx As Exception
 
       ' Attempt to create the settings file.
       Try
         ' Creating the writer overwrites the settings file. If that fails, Save reports it and
         ' returns.
         fs = New XmlTextWriter(Locations.File.Settings, Encoding.UTF8)
-      Catch SecondEx
-        MessageBox.Show("There was an error while trying to save settings:" & vbNewLine & vbTab & SecondEx.Message, "Save Settings Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Catch OpenEx
+        MessageBox.Show("There was an error while trying to save settings:" & vbNewLine & vbTab & OpenEx.Message, "Save Settings Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         If (fs IsNot Nothing) Then
           fs.Close()
         End If
@@ -102,8 +99,8 @@ Namespace Common
       ' Save settings.
       Try
         ser.Serialize(fs, Main)
-      Catch FirstEx
-        MessageBox.Show("There was an error while trying to save settings:" & vbNewLine & vbTab & FirstEx.InnerException.Message, "Save Settings Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Catch SerializeEx
+        MessageBox.Show("There was an error while trying to save settings:" & vbNewLine & vbTab & SerializeEx.InnerException.Message, "Save Settings Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
       End Try
 
       ' Tidy up the file system.

@@ -12,10 +12,7 @@ Friend Class File
 		' Invalid path characters make FileInfo throw, which is reported as False; a directory
 		' path also gives False.
 		Try
-			Dim oFile As New FileInfo(fileName)
-			Dim result As Boolean = oFile.Exists
-			oFile = Nothing
-			Return result
+			Return New FileInfo(fileName).Exists
 		Catch ex As Exception
 			Return False
 		End Try
@@ -104,7 +101,7 @@ Friend Class File
 			Using writer As New XmlTextWriter(filePath, System.Text.Encoding.UTF8)
 				writer.Formatting = Formatting.Indented
 				writer.Indentation = 1
-				writer.IndentChar = Microsoft.VisualBasic.Chr(9)
+				writer.IndentChar = vbTab
 				serializer.Serialize(writer, objectToSave)
 			End Using
 			If System.IO.File.Exists(fileName) Then
