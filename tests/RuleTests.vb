@@ -1,6 +1,6 @@
 Imports WakeOnLanEX.Common
 
-''' <summary>The rules the jobs rest on: settings, timers, files, portable mode and placeholders.</summary>
+''' <summary>The rules the program rests on: settings, timers, files, portable mode and placeholders.</summary>
 Public Class RuleTests
 
     <Fact>
